@@ -1,10 +1,7 @@
 Module Module1
     Public RTS As Integer       ' RTS
 
-    ''' <summary>
-    ''' Both spellings load the same DLL; Windows file names ignore case.
-    ''' </summary>
-    Public Declare Function InitDll Lib "RS232cSw.dll" (ByVal hWnd As Integer, ByVal ComNo As Integer) As Integer
+    Public Declare Function InitDll Lib "Rs232cSw.dll" (ByVal hWnd As Integer, ByVal ComNo As Integer) As Integer
     Public Declare Sub RtsOnOff Lib "Rs232cSw.dll" (ByVal Pin As Integer)
     Public Declare Sub EndDll Lib "Rs232cSw.dll" ()
 
